@@ -82,8 +82,8 @@ Public Class Form1
                     cont_chips.Text = (CLng(cont_chips.Text) + 1).ToString
                 End If
                 ' This runs for every scanned line, matched or not, so the grid stays on the
-                ' newest row.
-                DataGrid1.CurrentRowIndex = dt.Rows.Count - 1
+                ' newest row once there is one.
+                If dt.Rows.Count > 0 Then DataGrid1.CurrentRowIndex = dt.Rows.Count - 1
             Next
         End If
     End Sub
@@ -194,8 +194,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Finally runs also after the Return in Catch, so the button is disabled and relabelled
-    ''' whether or not Open succeeded.
+    ''' The Return in Catch ends a failed Open, so the button is disabled and relabelled only
+    ''' when Open succeeded.
     ''' </summary>
     Private Sub abrir_puerto(ByVal num_puerto As Integer)
         Try
@@ -215,22 +215,21 @@ Public Class Form1
                     MessageBox.Show(ex.Message, "Erreur de conexion", MessageBoxButtons.OK)
             End Select
             Return
-        Finally
-            b_abrir_puerto.Enabled = False
-            b_abrir_puerto.BackColor2 = Color.FromArgb(254, 244, 204)
-            b_abrir_puerto.BackColor1 = Color.FromArgb(255, 211, 142)
-            b_abrir_puerto.BorderNormalColor = Color.Red
-            Select Case idioma
-                Case "espa"
-                    b_abrir_puerto.Text = "        Puerto abierto"
-                Case "eng"
-                    b_abrir_puerto.Text = "        Port opened"
-                Case "fr"
-                    b_abrir_puerto.Text = "        Port ouvert"
-            End Select
-            b_sube_puerto.Visible = False
-            b_baja_puerto.Visible = False
         End Try
+        b_abrir_puerto.Enabled = False
+        b_abrir_puerto.BackColor2 = Color.FromArgb(254, 244, 204)
+        b_abrir_puerto.BackColor1 = Color.FromArgb(255, 211, 142)
+        b_abrir_puerto.BorderNormalColor = Color.Red
+        Select Case idioma
+            Case "espa"
+                b_abrir_puerto.Text = "        Puerto abierto"
+            Case "eng"
+                b_abrir_puerto.Text = "        Port opened"
+            Case "fr"
+                b_abrir_puerto.Text = "        Port ouvert"
+        End Select
+        b_sube_puerto.Visible = False
+        b_baja_puerto.Visible = False
     End Sub
 
     ''' <summary>
@@ -262,7 +261,7 @@ Public Class Form1
     ''' <summary>
     ''' Fills puertos_validos from slot 1 in the order the system lists the ports. Slot 0 is never
     ''' written, and the first zero slot marks the end. Names must have the form COMn, since the
-    ''' number is parsed with CInt. At most 16 ports fit.
+    ''' number is parsed with CInt: other names are left out. At most 16 ports fit.
     ''' </summary>
     Private Sub listado_puertos()
         Dim i, cont As Integer
@@ -270,7 +269,7 @@ Public Class Form1
         Dim alPorts As New ArrayList
         For i = 0 To My.Computer.Ports.SerialPortNames.Count - 1
             sTmp = My.Computer.Ports.SerialPortNames(i)
-            alPorts.Add(sTmp)
+            If sTmp Like "COM#*" Then alPorts.Add(sTmp)
         Next
         cont = 1
         For i = 0 To alPorts.Count - 1
@@ -280,8 +279,7 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Moves to the next listed port. When the next slot is empty it takes the previous one
-    ''' instead.
+    ''' Moves to the next listed port. From the last one it wraps to the first.
     ''' </summary>
     Private Sub b_sube_puerto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_sube_puerto.Click
         Dim i As Integer
@@ -293,7 +291,7 @@ Public Class Form1
         If puertos_validos(i + 1) <> 0 Then
             t_puerto.Text = puertos_validos(i + 1)
         Else
-            t_puerto.Text = puertos_validos(i - 1)
+            t_puerto.Text = puertos_validos(1)
         End If
     End Sub
 
@@ -554,8 +552,7 @@ Public Class Form1
                 primer_dato = "duplicados"
             ElseIf segundo_dato = "" Then
                 segundo_dato = "duplicados"
-            End If
-            If primer_dato <> "" And segundo_dato <> "" Then
+            Else
                 tercer_dato = "duplicados"
             End If
         End If
@@ -876,19 +873,18 @@ Public Class Form1
         muestra_duplicados = False
         Dim ruta As String = AppDomain.CurrentDomain.BaseDirectory & "settings.ini"
         Dim puerto As Integer
-        linea_grid = 0
+        If idiom = "" Then linea_grid = 0
         Dim idioma_config As String
         Dim historyTableStyle As DataGridTableStyle
-        texto_aux.Text = texto_aux.Text & ChrW(13)
+        texto_aux.Text = texto_aux.Text & ChrW(10)
         '---------------------------------------------------------------------
         '                       compruebo fich. ini
         '---------------------------------------------------------------------
 
         idioma_config = iniaccess.INIRead(ruta, "General Settings", "language", "Unknown")
 
-        ' While idioma is still empty the INI value decides; once a language is set, the argument
-        ' replaces it.
-        If idioma = "" Then
+        ' At load (idiom empty) the INI value decides; on a language change the argument does.
+        If idiom = "" Then
 
             Select Case idioma_config
                 Case "espa"
