@@ -279,7 +279,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Moves to the next listed port. From the last one it wraps to the first.
+    ''' Moves to the next listed port. From the last one, or from a port not listed, it wraps to the
+    ''' first.
     ''' </summary>
     Private Sub b_sube_puerto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_sube_puerto.Click
         Dim i As Integer
@@ -288,7 +289,7 @@ Public Class Form1
                 Exit For
             End If
         Next
-        If puertos_validos(i + 1) <> 0 Then
+        If i < 16 AndAlso puertos_validos(i + 1) <> 0 Then
             t_puerto.Text = puertos_validos(i + 1)
         Else
             t_puerto.Text = puertos_validos(1)

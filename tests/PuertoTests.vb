@@ -15,6 +15,10 @@ Public Class PuertoTests
         Next
         Assert.That(vistos, [Is].EqualTo({"5", "3", "5", "3"}))
 
+        f.t_puerto.Text = "7"
+        Clic(f.b_sube_puerto)
+        Assert.That(f.t_puerto.Text, [Is].EqualTo("3"))
+
         puertos(2) = 0
         Clic(f.b_sube_puerto)
         Assert.That(f.t_puerto.Text, [Is].EqualTo("3"))
