@@ -561,7 +561,7 @@ Partial Class Form1
         Me.cont_chips.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cont_chips.Location = New System.Drawing.Point(496, 381)
         Me.cont_chips.Name = "cont_chips"
-        Me.cont_chips.Size = New System.Drawing.Size(40, 16)
+        Me.cont_chips.Size = New System.Drawing.Size(40, 20)
         Me.cont_chips.TabIndex = 71
         Me.cont_chips.Text = "0"
         '

@@ -450,12 +450,11 @@ Public Class Form1
         muestra_duplicados = True
         Dim codigo As String
         Dim i, j As Long
-        ' The Duplicates column is added only on the first run. Removing it in
-        ' b__ver_tabla_duplicados_Click lets a later run add it again.
-        If dt.Columns.Count = 3 Then
-            dt.Columns.Add(New DataColumn("Duplicates", GetType(System.String)))
-            grid_con_duplicados()
-        End If
+        ' The Duplicates column is added anew on every run, after its style is mapped: the grid
+        ' binds a style to its column only when the table's columns change.
+        If dt.Columns.Count = 4 Then dt.Columns.RemoveAt(3)
+        grid_con_duplicados()
+        dt.Columns.Add(New DataColumn("Duplicates", GetType(System.String)))
         Dim iteraciones As Long
         iteraciones = 0
         barra_progreso.Value = 0
@@ -704,8 +703,7 @@ Public Class Form1
         For i = 0 To dt.Rows.Count - 1
             dt.Rows(i).Item(2) = i + 1
         Next
-        ' Dropping the column lets the Columns.Count = 3 check in busca_duplicados add it back
-        ' next time.
+        ' The column is dropped; the next busca_duplicados adds it again.
         dt.Columns.RemoveAt(3)
         cont_chips.Text = dt.Rows.Count.ToString
     End Sub

@@ -56,6 +56,11 @@ Public MustInherit Class Ayuda
         Return f.DataGrid1.TableStyles(0).GridColumnStyles.Cast(Of DataGridColumnStyle).Select(Function(c) c.HeaderText).ToArray
     End Function
 
+    ''' <summary>The column the fourth style is bound to, which Mono's DataGrid needs to draw it.</summary>
+    Public Shared Function EstiloDuplicados(ByVal f As Form1) As String
+        Return f.DataGrid1.TableStyles(0).GridColumnStyles(3).PropertyDescriptor?.Name
+    End Function
+
     ''' <summary>Text from the reader, handed on as PuertoLector_DataReceived does.</summary>
     Public Shared Sub Lee(ByVal f As Form1, ByVal texto As String)
         GetType(Form1).GetMethod("EscribirAux", Todos).Invoke(f, New Object() {texto})

@@ -7,6 +7,7 @@ Public Class DuplicadosTests
         LeeCodigos(f, "982000000000001", "982000000000002", "982000000000001", "982000000000001")
         Clic(f.b_duplicados)
         Assert.That(Tabla(f).Rows.Cast(Of DataRow).Select(Function(r) r(3)), [Is].EqualTo({"", "", "Duplicated", "Duplicated"}))
+        Assert.That(EstiloDuplicados(f), [Is].EqualTo("Duplicates"))
 
         Tabla(f).Rows(2)(0) = "982000000000003"
         Clic(f.b_duplicados)
@@ -22,5 +23,6 @@ Public Class DuplicadosTests
 
         Clic(f.b_duplicados)
         Assert.That(Tabla(f).Columns.Count, [Is].EqualTo(4))
+        Assert.That(EstiloDuplicados(f), [Is].EqualTo("Duplicates"))
     End Sub
 End Class
