@@ -53,7 +53,8 @@ Public Class Form1
             For i = linea_grid To texto_aux.Lines.Length - 2
                 ' The line length alone picks the layout: 30 and 31 are plain reads, 36 and 37
                 ' carry memory fields, and 39 and 45 are the caballos forms. Lines of any other
-                ' length are skipped without moving linea_grid, so a later call scans them again.
+                ' length are skipped without moving linea_grid, so a later call scans them again. So are
+                ' 37, 39 and 45 lines that limpia leaves too short for their slices.
                 ' Only the 30 and 31 cases reject a leading Chr(170).
                 If (texto_aux.Lines(i).Length = 30) And Not texto_aux.Lines(i).StartsWith(Chr(170)) Then
                     escribe_grid_simple(texto_aux.Lines(i))
@@ -68,15 +69,15 @@ Public Class Form1
                     escribe_grid_memoria(texto_aux.Lines(i))
                     linea_grid = i + 1
                     cont_chips.Text = (CLng(cont_chips.Text) + 1).ToString
-                ElseIf texto_aux.Lines(i).Length = 37 Then
+                ElseIf texto_aux.Lines(i).Length = 37 AndAlso limpia(texto_aux.Lines(i)).Length >= 31 Then
                     escribe_grid_memoria_hdx(texto_aux.Lines(i))
                     linea_grid = i + 1
                     cont_chips.Text = (CLng(cont_chips.Text) + 1).ToString
-                ElseIf texto_aux.Lines(i).Length = 39 Then
+                ElseIf texto_aux.Lines(i).Length = 39 AndAlso limpia(texto_aux.Lines(i)).Length >= 34 Then
                     escribe_grid_simple_caballos(texto_aux.Lines(i))
                     linea_grid = i + 1
                     cont_chips.Text = (CLng(cont_chips.Text) + 1).ToString
-                ElseIf texto_aux.Lines(i).Length = 45 Then
+                ElseIf texto_aux.Lines(i).Length = 45 AndAlso limpia(texto_aux.Lines(i)).Length >= 39 Then
                     escribe_grid_memoria_caballos(texto_aux.Lines(i))
                     linea_grid = i + 1
                     cont_chips.Text = (CLng(cont_chips.Text) + 1).ToString

@@ -18,9 +18,9 @@ Public Class LecturaTests
         Lee(f, entera.Substring(12) & vbCrLf)
         Assert.That(Filas(f), [Is].EqualTo({"982000000000001|FDXB|1"}))
 
-        Lee(f, Chr(170) & entera.Substring(1) & vbCrLf & Chr(170) & Linea(31, "HDX", "982000000000002").Substring(1) & vbCrLf & Linea(33, "FDXB", "982000000000003") & vbCrLf)
-        Assert.That(Filas(f), Has.Length.EqualTo(1))
-        Assert.That(f.cont_chips.Text, [Is].EqualTo("1"))
+        Lee(f, Chr(170) & entera.Substring(1) & vbCrLf & Chr(170) & Linea(31, "HDX", "982000000000002").Substring(1) & vbCrLf & Linea(33, "FDXB", "982000000000003") & vbCrLf & New String("x"c, 39) & vbCrLf & entera & vbCrLf)
+        Assert.That(Filas(f), Has.Length.EqualTo(2))
+        Assert.That(f.cont_chips.Text, [Is].EqualTo("2"))
     End Sub
 
     <Test> Public Sub Codigo23_SeCortaA15SoloConLaOpcionApagada()
