@@ -883,7 +883,8 @@ Public Class Form1
 
         idioma_config = iniaccess.INIRead(ruta, "General Settings", "language", "Unknown")
 
-        ' At load (idiom empty) the INI value decides; on a language change the argument does.
+        ' At load (idiom empty) the INI value decides, and a bad one counts as an error and keeps
+        ' the designer's English; on a language change the argument does.
         If idiom = "" Then
 
             Select Case idioma_config
@@ -895,6 +896,7 @@ Public Class Form1
                     idioma = "fr"
                 Case Else
                     errores = errores + 1
+                    idioma = "eng"
             End Select
         Else
             idioma = idiom

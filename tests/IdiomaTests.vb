@@ -18,13 +18,18 @@ Public Class IdiomaTests
         Assert.That(Filas(f), Has.Length.EqualTo(3))
     End Sub
 
-    <Test> Public Sub SinIdiomaEnSettingsIni_ElBotonLoFija()
-        Dim f As Form1 = Abre(Ini("language="))
-        LeeCodigos(f, "982000000000001", "982000000000001")
-        Clic(f.b_frances)
-        Assert.That(Cabeceras(f)(0), [Is].EqualTo("Numero du chip"))
-        Clic(f.b_duplicados)
-        Assert.That(Tabla(f).Rows(1)(3), [Is].EqualTo("Doublon"))
+    <Test> Public Sub SinIdiomaEnSettingsIni_InglesConUnMensajeYElBotonLoFija()
+        Using d As New Dialogos
+            Dim f As Form1 = Abre(Ini("language="))
+            Assert.That(d.Mensajes, Has.Count.EqualTo(1).And.Some.Contains("Error loading .ini file"))
+            LeeCodigos(f, "982000000000001", "982000000000001")
+            Clic(f.b_duplicados)
+            Assert.That(Tabla(f).Rows(1)(3), [Is].EqualTo("Duplicated"))
+            Clic(f.b_frances)
+            Assert.That(Cabeceras(f)(0), [Is].EqualTo("Numero du chip"))
+            Clic(f.b_duplicados)
+            Assert.That(Tabla(f).Rows(1)(3), [Is].EqualTo("Doublon"))
+        End Using
     End Sub
 
     <Test> Public Sub AcercaDe_MuestraAboutRtf()
