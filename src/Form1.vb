@@ -298,7 +298,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Moves to the previous listed port. From the first one it wraps to the last nonzero slot.
+    ''' Moves to the previous listed port. From the first one, or from a port not listed, it wraps to
+    ''' the last nonzero slot.
     ''' </summary>
     Private Sub b_baja_puerto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles b_baja_puerto.Click
         Dim i As Integer
@@ -307,7 +308,7 @@ Public Class Form1
                 Exit For
             End If
         Next
-        If i > 1 Then
+        If i > 1 AndAlso i <= 16 Then
             t_puerto.Text = puertos_validos(i - 1)
         Else
             Dim j As Integer

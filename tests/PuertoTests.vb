@@ -18,6 +18,9 @@ Public Class PuertoTests
         f.t_puerto.Text = "7"
         Clic(f.b_sube_puerto)
         Assert.That(f.t_puerto.Text, [Is].EqualTo("3"))
+        f.t_puerto.Text = "7"
+        Clic(f.b_baja_puerto)
+        Assert.That(f.t_puerto.Text, [Is].EqualTo("5"))
 
         puertos(2) = 0
         Clic(f.b_sube_puerto)
