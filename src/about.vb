@@ -8,9 +8,10 @@ Public Class about
         ' The document is read from the program's folder, not the current working directory.
         s_FileName = System.AppDomain.CurrentDomain.BaseDirectory & "about.rtf"
 
+        Dim s_File As FileStream = Nothing
         ' Any failure, such as a missing or unreadable file, is swallowed, leaving the box empty.
         Try
-            Dim s_File As New FileStream(s_FileName, FileMode.Open, FileAccess.Read)
+            s_File = New FileStream(s_FileName, FileMode.Open, FileAccess.Read)
             Dim s_FileInfo As New FileInfo(s_FileName)
             Dim s_Extension As String
 
@@ -24,7 +25,7 @@ Public Class about
 
             s_File.Close()
         Catch ex As Exception
-
+            If s_File IsNot Nothing Then s_File.Close()
         End Try
     End Sub
 End Class
