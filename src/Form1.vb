@@ -938,7 +938,7 @@ Public Class Form1
         End Select
         col1.Width = 201
         col1.NullText = ""
-        historyTableStyle.GridColumnStyles.Add(CType(col1, DataGridColumnStyle))
+        historyTableStyle.GridColumnStyles.Add(col1)
 
         col1 = New DataGridTextBoxColumn
         col1.MappingName = "Technology"
@@ -952,7 +952,7 @@ Public Class Form1
         End Select
         col1.Width = 116
         col1.NullText = ""
-        historyTableStyle.GridColumnStyles.Add(CType(col1, DataGridColumnStyle))
+        historyTableStyle.GridColumnStyles.Add(col1)
 
         col1 = New DataGridTextBoxColumn
         col1.MappingName = "Position"
@@ -966,7 +966,7 @@ Public Class Form1
         End Select
         col1.Width = 116
         col1.NullText = ""
-        historyTableStyle.GridColumnStyles.Add(CType(col1, DataGridColumnStyle))
+        historyTableStyle.GridColumnStyles.Add(col1)
 
         col1 = New DataGridTextBoxColumn
         ' The fourth style starts unmapped and zero wide until grid_con_duplicados maps it to
@@ -982,7 +982,7 @@ Public Class Form1
         End Select
         col1.Width = 0
         col1.NullText = ""
-        historyTableStyle.GridColumnStyles.Add(CType(col1, DataGridColumnStyle))
+        historyTableStyle.GridColumnStyles.Add(col1)
 
 
         ' On a language change the old style is removed first, so the grid keeps one style for
