@@ -875,20 +875,20 @@ Public Class Form1
         Dim ruta As String = AppDomain.CurrentDomain.BaseDirectory & "settings.ini"
         Dim puerto As Integer
         If idiom = "" Then linea_grid = 0
-        Dim idioma_config As String
+        Dim valor_config As String
         Dim historyTableStyle As DataGridTableStyle
         texto_aux.Text = texto_aux.Text & ChrW(10)
         '---------------------------------------------------------------------
         '                       compruebo fich. ini
         '---------------------------------------------------------------------
 
-        idioma_config = iniaccess.INIRead(ruta, "General Settings", "language", "Unknown")
+        valor_config = iniaccess.INIRead(ruta, "General Settings", "language", "Unknown")
 
         ' At load (idiom empty) the INI value decides, and a bad one counts as an error and keeps
         ' the designer's English; on a language change the argument does.
         If idiom = "" Then
 
-            Select Case idioma_config
+            Select Case valor_config
                 Case "espa"
                     idioma = "espa"
                 Case "eng"
@@ -995,9 +995,9 @@ Public Class Form1
         '---------------------------------------------------------------------
         '                           autoarranque
         '---------------------------------------------------------------------
-        idioma_config = iniaccess.INIRead(ruta, "General Settings", "autoopen", "Unknown")
+        valor_config = iniaccess.INIRead(ruta, "General Settings", "autoopen", "Unknown")
 
-        Select Case idioma_config
+        Select Case valor_config
             Case "0"
                 b_autoopen.Selected = False
             Case "1"
@@ -1009,9 +1009,9 @@ Public Class Form1
         '---------------------------------------------------------------------
         '                           tecnología
         '---------------------------------------------------------------------
-        idioma_config = iniaccess.INIRead(ruta, "General Settings", "tech", "Unknown")
+        valor_config = iniaccess.INIRead(ruta, "General Settings", "tech", "Unknown")
 
-        Select Case idioma_config
+        Select Case valor_config
             Case "0"
                 b_tech.Selected = False
             Case "1"
@@ -1023,9 +1023,9 @@ Public Class Form1
         '---------------------------------------------------------------------
         '                           memoria
         '---------------------------------------------------------------------
-        idioma_config = iniaccess.INIRead(ruta, "General Settings", "memory", "Unknown")
+        valor_config = iniaccess.INIRead(ruta, "General Settings", "memory", "Unknown")
 
-        Select Case idioma_config
+        Select Case valor_config
             Case "0"
                 b_mem.Selected = False
             Case "1"
@@ -1037,9 +1037,9 @@ Public Class Form1
         '---------------------------------------------------------------------
         '                           duplicados
         '---------------------------------------------------------------------
-        idioma_config = iniaccess.INIRead(ruta, "General Settings", "saveduplicates", "Unknown")
+        valor_config = iniaccess.INIRead(ruta, "General Settings", "saveduplicates", "Unknown")
 
-        Select Case idioma_config
+        Select Case valor_config
             Case "0"
                 b_dupli.Selected = False
             Case "1"
@@ -1052,15 +1052,15 @@ Public Class Form1
         '---------------------------------------------------------------------
         '                           puerto
         '---------------------------------------------------------------------
-        idioma_config = iniaccess.INIRead(ruta, "General Settings", "port", "Unknown")
+        valor_config = iniaccess.INIRead(ruta, "General Settings", "port", "Unknown")
         Try
             ' Port numbers above 15 or non-numeric values count as errors and leave t_puerto
             ' unchanged.
-            puerto = CInt(idioma_config)
+            puerto = CInt(valor_config)
             If puerto > 15 Then
                 errores = errores + 1
             Else
-                t_puerto.Text = idioma_config
+                t_puerto.Text = valor_config
             End If
         Catch ex As Exception
             errores = errores + 1
@@ -1069,9 +1069,9 @@ Public Class Form1
         '---------------------------------------------------------------------
         '                          duplicados
         '---------------------------------------------------------------------
-        idioma_config = iniaccess.INIRead(ruta, "General Settings", "saveduplicates", "Unknown")
+        valor_config = iniaccess.INIRead(ruta, "General Settings", "saveduplicates", "Unknown")
 
-        Select Case idioma_config
+        Select Case valor_config
             Case "0"
                 b_dupli.Selected = False
             Case "1"
