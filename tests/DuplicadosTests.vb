@@ -1,4 +1,4 @@
-''' <summary>Jobs 5 and 6: duplicates search and delete.</summary>
+''' <summary>The duplicates search and delete.</summary>
 Public Class DuplicadosTests
     Inherits Ayuda
 

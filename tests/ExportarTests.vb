@@ -1,4 +1,4 @@
-''' <summary>Jobs 7 and 8: the .txt and Excel exports, through the save dialog.</summary>
+''' <summary>The .txt and Excel exports, through the save dialog.</summary>
 Public Class ExportarTests
     Inherits Ayuda
 

@@ -1,4 +1,4 @@
-''' <summary>Job 10, the language buttons, and job 12, the about window.</summary>
+''' <summary>The language buttons and the about window.</summary>
 Public Class IdiomaTests
     Inherits Ayuda
 

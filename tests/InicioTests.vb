@@ -1,4 +1,4 @@
-''' <summary>Jobs 1 and 9: the start reads settings.ini, and Save settings writes it back.</summary>
+''' <summary>The start reads settings.ini, and Save settings writes it back.</summary>
 Public Class InicioTests
     Inherits Ayuda
 

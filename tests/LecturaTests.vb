@@ -1,4 +1,4 @@
-''' <summary>Job 4, reading chips, and job 11, the 23-digit option.</summary>
+''' <summary>Reading chips, and the 23-digit option.</summary>
 Public Class LecturaTests
     Inherits Ayuda
 

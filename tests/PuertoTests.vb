@@ -1,4 +1,4 @@
-''' <summary>Jobs 2 and 3, and the start's port list.</summary>
+''' <summary>The port arrows and opening, and the start's port list.</summary>
 Public Class PuertoTests
     Inherits Ayuda
 
